@@ -12,10 +12,22 @@ Public Class JobTests
     'Types the command and presses Enter; returns the lines the list gained
     Private Shared Function Send(command As String) As String()
         Window.ListBoxShow.Items.Clear()
+        Dim record As String = Environment.GetEnvironmentVariable("BROWSER_STUB_LOG")
+        If record IsNot Nothing Then File.Delete(record)
         Window.txtInput.Text = command
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Window.txtInput, {New KeyEventArgs(Keys.Enter)})
         Assert.Equal("", Window.txtInput.Text)
         Return Window.ListBoxShow.Items.Cast(Of String)().ToArray()
+    End Function
+
+    'The address the browser stand-in was asked to open; it starts asynchronously
+    Private Shared Function Opened() As String
+        Dim record As String = Environment.GetEnvironmentVariable("BROWSER_STUB_LOG")
+        Dim waited As Stopwatch = Stopwatch.StartNew()
+        Do Until File.Exists(record) AndAlso File.ReadAllText(record).EndsWith(vbLf) OrElse waited.Elapsed.TotalSeconds > 10
+            Threading.Thread.Sleep(50)
+        Loop
+        Return File.ReadAllText(record).TrimEnd(ChrW(10))
     End Function
 
     <Fact>
@@ -29,6 +41,50 @@ Public Class JobTests
         Assert.Equal(Window.Drive & "Program Files (x86)", Window.PFX64)
         Assert.Equal(Window.Drive & "Program Files\", Window.WXP)
         Assert.Equal(Directory.Exists(Window.Drive & "Program Files"), Window.XP = Window.PFXP)
+    End Sub
+
+    <Fact>
+    Public Sub FacebookOpensFacebook()
+        Assert.Equal({vbCr & "Let me get your browser going.", vbCr & "Facebook should be open. :)"}, Send("Facebook"))
+        Assert.Equal("http://www.facebook.com", Opened())
+    End Sub
+
+    <Fact>
+    Public Sub GoogleOpensGoogle()
+        Assert.Equal({vbCr & "Let me get your browser going.", vbCr & "Google should be open. :)"}, Send("google.com"))
+        Assert.Equal("http://www.google.com", Opened())
+    End Sub
+
+    <Fact>
+    Public Sub NewsCnnOpensCnn()
+        Assert.Equal({"Opening CNN NEWS.", "http://www.CNN.com Should be open"}, Send("News CNN"))
+        Assert.Equal("http://www.CNN.com", Opened())
+    End Sub
+
+    <Fact>
+    Public Sub NewsFoxOpensFoxNews()
+        Assert.Equal({"Opening FOX NEWS.", "http://www.foxnews.com should be open"}, Send("News FOXNEWS"))
+        Assert.Equal("http://www.foxnews.com", Opened())
+    End Sub
+
+    <Fact>
+    Public Sub SearchOpensAGoogleSearch()
+        Assert.Equal({vbCr & "Let me get your browser going.", vbCr & "Your Search Should Be Open."}, Send("!Search cats and dogs #1"))
+        Assert.Equal("https://www.google.com/search?q= cats and dogs #1", Opened())
+    End Sub
+
+    <Fact>
+    Public Sub UrlOpensTheAddress()
+        Assert.Equal({vbCr & "Let me get your browser going.", "Your URL(http://example.org) Should Be Open"}, Send("!URL example.org"))
+        Assert.Equal("http://example.org", Opened())
+    End Sub
+
+    <Fact>
+    Public Sub LowercaseSearchAndUrlAreReplacedToo()
+        Send("!search cats")
+        Assert.Equal("https://www.google.com/search?q= cats", Opened())
+        Assert.Equal("Your URL(http://example.org) Should Be Open", Send("!url example.org").Last())
+        Assert.Equal("http://example.org", Opened())
     End Sub
 
     <Fact>
