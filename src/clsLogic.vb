@@ -360,8 +360,8 @@ Public Class clsLogic
             Dim hour As Double
             Dim minute As Double
             Dim time As Date
-            ' Hours 13 to 23 drop by 12 while 0 and 12 stay as they are. So 13:05 shows as "1:5"
-            ' and 00:30 as "0:30". Minutes are not padded and no AM or PM is added.
+            ' Hours 13 to 23 drop by 12 while 0 and 12 stay as they are. So 13:05 shows as "1:05 PM"
+            ' and 00:30 as "0:30 AM".
             time = TimeOfDay
             'We then determine that this is true greater than 12 the TimeOfDay will return the hour and minutes
             If time.Hour > 12 Then
@@ -371,7 +371,7 @@ Public Class clsLogic
                 hour = time.Hour
             End If
             'Pass this to the user letting them know the action is complete
-            frmInput.ListBoxShow.Items.Add(hour & ":" & TimeOfDay.Minute)
+            frmInput.ListBoxShow.Items.Add(hour & ":" & Format(time.Minute, "00") & If(time.Hour < 12, " AM", " PM"))
             frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
         End If
         'End the Time Reply

@@ -110,7 +110,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub TimeShowsTwelveHourTime()
-        Dim format = Function(t As Date) If(t.Hour > 12, t.Hour - 12, t.Hour) & ":" & t.Minute
+        Dim format = Function(t As Date) If(t.Hour > 12, t.Hour - 12, t.Hour) & ":" & t.ToString("mm") & If(t.Hour < 12, " AM", " PM")
         Dim before As Date = Date.Now
         Dim line As String = Send("Time").Single()
         Assert.Contains(line, {format(before), format(Date.Now)})
