@@ -8,14 +8,9 @@ Public Class clsLogic
         'Declare the variables
         Dim firstVar As String
         Dim strNumber As String
-        Dim str As String
 
         'Hold the value from 'txtInput' textbox on the GUI
         Dim Input1 As String
-        Dim Input2 As String
-        Dim Input3 As String
-        Dim Input4 As String
-        Dim Input6 As String
         'Hold the number value from frmInput to increase
         Dim value1 As Integer
         Dim value2 As String
@@ -27,9 +22,6 @@ Public Class clsLogic
         ' ArgumentOutOfRangeException when set above Maximum, so its ten steps stay in range only
         ' while frmInput.value is 0.
         value1 = frmInput.value
-        Input2 = frmInput.facebook
-        Input3 = frmInput.google
-        Input4 = frmInput.search
         value2 = frmInput.PFX64
         value3 = frmInput.Drive
 
@@ -358,7 +350,6 @@ Public Class clsLogic
         'Here we do Time (24 Hour Time every where else :) )
         If Input1 = "Time" Or Input1 = "time" Then
             Dim hour As Double
-            Dim minute As Double
             Dim time As Date
             ' Hours 13 to 23 drop by 12 while 0 and 12 stay as they are. So 13:05 shows as "1:05 PM"
             ' and 00:30 as "0:30 AM".

@@ -2,9 +2,6 @@ Public Class frmInput
 
     'Read by clsLogic.Reply
     Public value As Integer = 0
-    Public facebook As String
-    Public google As String
-    Public search As String
     Public PFX64 As String
     Public Drive As String
     Public XP As String
