@@ -10,20 +10,20 @@ Public Class clsLogic
         Dim strNumber As String
 
         'Hold the value from 'txtInput' textbox on the GUI
-        Dim Input1 As String
+        Dim userInput As String
         'Hold the number value from frmInput to increase
-        Dim value1 As Integer
-        Dim value2 As String
-        Dim value3 As String
+        Dim progress As Integer
+        Dim programFilesX86 As String
+        Dim drive As String
 
         'I prefer this method vs at design time
-        Input1 = frmInput.txtInput.Text
+        userInput = frmInput.txtInput.Text
         ' The Facebook case counts up from this value instead of from 0. ProgressBar.Value throws
         ' ArgumentOutOfRangeException when set above Maximum, so its ten steps stay in range only
         ' while frmInput.value is 0.
-        value1 = frmInput.value
-        value2 = frmInput.PFX64
-        value3 = frmInput.Drive
+        progress = frmInput.value
+        programFilesX86 = frmInput.PFX64
+        drive = frmInput.Drive
 
         'Carried over from before, these are variables
         'There are a set of variables here for stepping over that will be carried about
@@ -43,159 +43,159 @@ Public Class clsLogic
         frmInput.ProgressBar1.Value = 0
 
         'Start the first browser case
-        If Input1 = "Facebook" Or Input1 = "facebook" Or Input1 = "facebook.com" Or Input1 = "Facebook.com" Or Input1 = "www.facebook.com" Or Input1 = "www.Facebook.com" Or Input1 = "http://Facebook.com" Or Input1 = "http://facebook.com" Then
+        If userInput = "Facebook" Or userInput = "facebook" Or userInput = "facebook.com" Or userInput = "Facebook.com" Or userInput = "www.facebook.com" Or userInput = "www.Facebook.com" Or userInput = "http://Facebook.com" Or userInput = "http://facebook.com" Then
             'Progress bar increasing
-            value1 = value1 + 1
+            progress = progress + 1
             ' Only the spellings listed in the If above reach this point. Under the default binary
             ' comparison, other casings such as "FACEBOOK" match nothing here or below.
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
             frmInput.ListBoxShow.Items.Add(vbCr & "Let me get your browser going.")
             ' Setting TopIndex to the last index scrolls the list so the newest line stays
             ' visible.
             frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
             System.Diagnostics.Process.Start("http://www.facebook.com")
             'Finilize the progress bar to the max
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
             'Pass this to the user letting them know the action is complete
             frmInput.ListBoxShow.Items.Add(vbCr & "Facebook should be open. :)")
             frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
         End If
         'Set the progress bar to zero after reply has been done or to start on a new reply
-        value1 = 0
+        progress = 0
         ' This reset runs after every block, matched or not, so each later case starts from 0
         ' whatever the case before it reached.
-        frmInput.ProgressBar1.Value = value1
+        frmInput.ProgressBar1.Value = progress
 
         'Start the second browser case
-        If Input1 = "Google" Or Input1 = "google" Or Input1 = "Google.com" Or Input1 = "google.com" Or Input1 = "www.google.com" Or Input1 = "www.Google.com" Or Input1 = "http://Google.com" Or Input1 = "http://google.com" Then
+        If userInput = "Google" Or userInput = "google" Or userInput = "Google.com" Or userInput = "google.com" Or userInput = "www.google.com" Or userInput = "www.Google.com" Or userInput = "http://Google.com" Or userInput = "http://google.com" Then
             'Progress bar increasing
-            value1 = 0
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
+            progress = 0
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
             frmInput.ListBoxShow.Items.Add(vbCr & "Let me get your browser going.")
             frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
             System.Diagnostics.Process.Start("http://www.google.com")
             'Finilize the progress bar to the max
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
             'Pass this to the user letting them know the action is complete
             frmInput.ListBoxShow.Items.Add(vbCr & "Google should be open. :)")
             frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
         End If
         'Set the progress bar to zero after reply has been done or to start on a new reply
-        value1 = 0
-        frmInput.ProgressBar1.Value = value1
+        progress = 0
+        frmInput.ProgressBar1.Value = progress
 
         'Start the third browser case
-        If Input1 = "News CNN" Or Input1 = "news CNN" Or Input1 = "NEWS cnn" Or Input1 = "news cnn" Then
+        If userInput = "News CNN" Or userInput = "news CNN" Or userInput = "NEWS cnn" Or userInput = "news cnn" Then
             'Progress bar increasing
-            value1 = 0
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
+            progress = 0
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
             frmInput.ListBoxShow.Items.Add("Opening CNN NEWS.")
             frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
             System.Diagnostics.Process.Start("http://www.CNN.com")
             'Finilize the progress bar to the max
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
             'Pass this to the user letting them know the action is complete
             frmInput.ListBoxShow.Items.Add("http://www.CNN.com Should be open")
             frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
         End If
         'Set the progress bar to zero after reply has been done or to start on a new reply
-        value1 = 0
-        frmInput.ProgressBar1.Value = value1
+        progress = 0
+        frmInput.ProgressBar1.Value = progress
 
         'Start the Fourth browser case
-        If Input1 = "News FOXNEWS" Or Input1 = "news FoxNews" Or Input1 = "NEWS FOXNEWS" Or Input1 = "news foxnews" Or Input1 = "News foxnews" Or Input1 = "News FoxNews" Then
+        If userInput = "News FOXNEWS" Or userInput = "news FoxNews" Or userInput = "NEWS FOXNEWS" Or userInput = "news foxnews" Or userInput = "News foxnews" Or userInput = "News FoxNews" Then
             'Progress bar increasing
-            value1 = 0
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
+            progress = 0
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
             frmInput.ListBoxShow.Items.Add("Opening FOX NEWS.")
             frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
             System.Diagnostics.Process.Start("http://www.foxnews.com")
             'Finilize the progress bar to the max
-            value1 = value1 + 1
-            frmInput.ProgressBar1.Value = value1
+            progress = progress + 1
+            frmInput.ProgressBar1.Value = progress
             'Pass this to the user letting them know the action is complete
             frmInput.ListBoxShow.Items.Add("http://www.foxnews.com should be open")
             frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
         End If
         'Set the progress bar to zero after reply has been done or to start on a new reply
-        value1 = 0
-        frmInput.ProgressBar1.Value = value1
+        progress = 0
+        frmInput.ProgressBar1.Value = progress
 
         'Here we go with searching (Finaly)
-        If Input1.Contains("!Search") = True Or Input1.Contains("!search") = True Then
+        If userInput.Contains("!Search") = True Or userInput.Contains("!search") = True Then
             'Here we will get the search to work. So far so good
             Dim Search As String
             Dim url As String
@@ -205,7 +205,7 @@ Public Class clsLogic
             url = ("https://www.google.com/search?q=")
             Try
 
-                strNumber = Replace(Input1, Search, url, 1, -1)
+                strNumber = Replace(userInput, Search, url, 1, -1)
                 'Add this option in, thus if excessed but is not correct case from the object
                 If strNumber.Contains("!search") = True Then
                     ' The Replace above is case-sensitive, so a lowercase "!search" survives it
@@ -216,28 +216,28 @@ Public Class clsLogic
                 End If
 
                 'We are setting the progress bar for it's use
-                value1 = 0
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
+                progress = 0
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
                 frmInput.ListBoxShow.Items.Add(vbCr & "Let me get your browser going.")
                 frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
                 ' On .NET Framework, Process.Start with a single string goes through the shell, so
                 ' a URL opens in the default browser. Text the shell cannot open throws.
                 System.Diagnostics.Process.Start(strNumber)
@@ -245,8 +245,8 @@ Public Class clsLogic
                 'We are now going to pass a resulting back to the user in the listbox
                 frmInput.ListBoxShow.Items.Add(vbCr & "Your Search Should Be Open.")
                 frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
 
             Catch
                 ' Any exception inside the Try ends here, including Process.Start having nothing
@@ -256,11 +256,11 @@ Public Class clsLogic
             End Try
         End If
         'Set the progress bar to zero after reply has been done or to start on a new reply
-        value1 = 0
-        frmInput.ProgressBar1.Value = value1
+        progress = 0
+        frmInput.ProgressBar1.Value = progress
 
         'Start the URL retrieving
-        If Input1.Contains("!URL ") = True Or Input1.Contains("!url") = True Then
+        If userInput.Contains("!URL ") = True Or userInput.Contains("!url") = True Then
             'Here we will get the URL to work
             Dim Search As String
             Dim url As String
@@ -271,7 +271,7 @@ Public Class clsLogic
             url = ("http://")
             Try
 
-                firstVar = Replace(Input1, Search, url, 1, -1)
+                firstVar = Replace(userInput, Search, url, 1, -1)
                 'Add this option in, thus if excessed but is not correct case from the object
                 If firstVar.Contains("!url ") = True Then
                     Dim search2 As String
@@ -280,35 +280,35 @@ Public Class clsLogic
                 End If
 
                 'We are setting the progress bar for it's use
-                value1 = 0
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
+                progress = 0
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
                 frmInput.ListBoxShow.Items.Add(vbCr & "Let me get your browser going.")
                 frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
                 System.Diagnostics.Process.Start(firstVar)
 
                 'We are now going to pass a resulting back to the user in the listbox
                 frmInput.ListBoxShow.Items.Add("Your URL(" + firstVar + ") Should Be Open")
                 frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
-                value1 = value1 + 1
-                frmInput.ProgressBar1.Value = value1
+                progress = progress + 1
+                frmInput.ProgressBar1.Value = progress
 
             Catch
                 MessageBox.Show("Somethings wrong with the database")
@@ -318,25 +318,25 @@ Public Class clsLogic
 
         'Here we do c drive
         'Set the progress bar to zero after reply has been done or to start on a new reply
-        value1 = 0
-        frmInput.ProgressBar1.Value = value1
-        If Input1 = "Drive" Or Input1 = "drive" Then
+        progress = 0
+        frmInput.ProgressBar1.Value = progress
+        If userInput = "Drive" Or userInput = "drive" Then
             'Pass this to the user letting them know the action is complete
-            frmInput.ListBoxShow.Items.Add(vbCr & "Your current hard disk drive is, " + value3)
+            frmInput.ListBoxShow.Items.Add(vbCr & "Your current hard disk drive is, " + drive)
             frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
         End If
         'End the C Drive Reply
 
         'Here do PFX(64) The Most Common Spot
-        If Input1 = "Programs" Or Input1 = "programs" Or Input1 = "Program Files" Or Input1 = "program files" Then
-            ' The message is built from value3, not value2, so value3 needs a trailing separator.
+        If userInput = "Programs" Or userInput = "programs" Or userInput = "Program Files" Or userInput = "program files" Then
+            ' The message is built from drive, not programFilesX86, so drive needs a trailing separator.
             ' For example, "C:\" gives "C:\Program Files (x86)\".
-            If System.IO.Directory.Exists(value2) Then
+            If System.IO.Directory.Exists(programFilesX86) Then
                 'Pass this to the user letting them know the action is complete
-                frmInput.ListBoxShow.Items.Add(vbCr & "Your most common Program Files folder is; " + value3 + "Program Files (x86)\")
+                frmInput.ListBoxShow.Items.Add(vbCr & "Your most common Program Files folder is; " + drive + "Program Files (x86)\")
                 frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
             Else
-                ' When value2 does not exist and PFxp differs from YesPF, no line is added at all,
+                ' When programFilesX86 does not exist and PFxp differs from YesPF, no line is added at all,
                 ' and Blank is not called either.
                 If PFxp = YesPF Then
                     'Pass this to the user letting them know the action is complete
@@ -348,7 +348,7 @@ Public Class clsLogic
         'End the XP or 86x reply
 
         'Here we do Time (24 Hour Time every where else :) )
-        If Input1 = "Time" Or Input1 = "time" Then
+        If userInput = "Time" Or userInput = "time" Then
             Dim hour As Double
             Dim time As Date
             ' Hours 13 to 23 drop by 12 while 0 and 12 stay as they are. So 13:05 shows as "1:05 PM"
@@ -368,7 +368,7 @@ Public Class clsLogic
         'End the Time Reply
 
         'Now we start to run 1 more if statement, this is for a command, obviously it is help
-        If Input1 = "Help" Or Input1 = "help" Or Input1 = "Help?" Or Input1 = "help?" Or Input1 = "/Help" Or Input1 = "/help" Then
+        If userInput = "Help" Or userInput = "help" Or userInput = "Help?" Or userInput = "help?" Or userInput = "/Help" Or userInput = "/help" Then
             'Predine what we want in the help list thus they know what they can do with it
             frmInput.ListBoxShow.Items.Add(vbCr & "Some Of My Most Common Functions Are:")
             frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
@@ -395,7 +395,7 @@ Public Class clsLogic
         End If
 
         'This if statement determines if the user hit no presets and just pressed enter
-        If Input1 = "" Then
+        If userInput = "" Then
             ' Only empty input gets the fallback reply. Any other text that matched no block adds
             ' nothing to the list.
             Blank()
