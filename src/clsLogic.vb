@@ -6,8 +6,8 @@ Public Class clsLogic
     ''' </summary>
     Public Shared Sub Reply()
         'Declare the variables
-        Dim firstVar As String
-        Dim strNumber As String
+        Dim pageUrl As String
+        Dim searchUrl As String
 
         'Hold the value from 'txtInput' textbox on the GUI
         Dim userInput As String
@@ -205,14 +205,14 @@ Public Class clsLogic
             url = ("https://www.google.com/search?q=")
             Try
 
-                strNumber = Replace(userInput, Search, url, 1, -1)
+                searchUrl = Replace(userInput, Search, url, 1, -1)
                 'Add this option in, thus if excessed but is not correct case from the object
-                If strNumber.Contains("!search") = True Then
+                If searchUrl.Contains("!search") = True Then
                     ' The Replace above is case-sensitive, so a lowercase "!search" survives it
                     ' and is replaced here instead.
                     Dim search2 As String
                     search2 = ("!search")
-                    strNumber = Replace(strNumber, search2, url, 1, -1)
+                    searchUrl = Replace(searchUrl, search2, url, 1, -1)
                 End If
 
                 'We are setting the progress bar for it's use
@@ -240,7 +240,7 @@ Public Class clsLogic
                 frmInput.ProgressBar1.Value = progress
                 ' On .NET Framework, Process.Start with a single string goes through the shell, so
                 ' a URL opens in the default browser. Text the shell cannot open throws.
-                System.Diagnostics.Process.Start(strNumber)
+                System.Diagnostics.Process.Start(searchUrl)
 
                 'We are now going to pass a resulting back to the user in the listbox
                 frmInput.ListBoxShow.Items.Add(vbCr & "Your Search Should Be Open.")
@@ -271,12 +271,12 @@ Public Class clsLogic
             url = ("http://")
             Try
 
-                firstVar = Replace(userInput, Search, url, 1, -1)
+                pageUrl = Replace(userInput, Search, url, 1, -1)
                 'Add this option in, thus if excessed but is not correct case from the object
-                If firstVar.Contains("!url ") = True Then
+                If pageUrl.Contains("!url ") = True Then
                     Dim search2 As String
                     search2 = ("!url ")
-                    firstVar = Replace(firstVar, search2, url, 1, -1)
+                    pageUrl = Replace(pageUrl, search2, url, 1, -1)
                 End If
 
                 'We are setting the progress bar for it's use
@@ -302,10 +302,10 @@ Public Class clsLogic
                 frmInput.ProgressBar1.Value = progress
                 progress = progress + 1
                 frmInput.ProgressBar1.Value = progress
-                System.Diagnostics.Process.Start(firstVar)
+                System.Diagnostics.Process.Start(pageUrl)
 
                 'We are now going to pass a resulting back to the user in the listbox
-                frmInput.ListBoxShow.Items.Add("Your URL(" + firstVar + ") Should Be Open")
+                frmInput.ListBoxShow.Items.Add("Your URL(" + pageUrl + ") Should Be Open")
                 frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
                 progress = progress + 1
                 frmInput.ProgressBar1.Value = progress
