@@ -27,9 +27,9 @@ Public Class clsLogic
 
         'Carried over from before, these are variables
         'There are a set of variables here for stepping over that will be carried about
-        Dim YesPF As String = frmInput.XP
-        Dim PFxp As String = frmInput.PFXP
-        Dim YesPFXP As String = frmInput.WXP
+        Dim yes As String = frmInput.XP
+        Dim programFilesFound As String = frmInput.PFXP
+        Dim programFilesPath As String = frmInput.WXP
 
         'These are all common reply format for this one
 
@@ -329,18 +329,18 @@ Public Class clsLogic
 
         'Here do PFX(64) The Most Common Spot
         If userInput = "Programs" Or userInput = "programs" Or userInput = "Program Files" Or userInput = "program files" Then
-            ' The message is built from drive, not programFilesX86, so drive needs a trailing separator.
-            ' For example, "C:\" gives "C:\Program Files (x86)\".
+            ' The message is built from drive, not programFilesX86, so drive needs a trailing
+            ' separator. For example, "C:\" gives "C:\Program Files (x86)\".
             If System.IO.Directory.Exists(programFilesX86) Then
                 'Pass this to the user letting them know the action is complete
                 frmInput.ListBoxShow.Items.Add(vbCr & "Your most common Program Files folder is; " + drive + "Program Files (x86)\")
                 frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
             Else
-                ' When programFilesX86 does not exist and PFxp differs from YesPF, no line is added at all,
-                ' and Blank is not called either.
-                If PFxp = YesPF Then
+                ' When programFilesX86 does not exist and programFilesFound differs from yes, no line is
+                ' added at all, and Blank is not called either.
+                If programFilesFound = yes Then
                     'Pass this to the user letting them know the action is complete
-                    frmInput.ListBoxShow.Items.Add(vbCr & "Your Program Files folder is; " + YesPFXP)
+                    frmInput.ListBoxShow.Items.Add(vbCr & "Your Program Files folder is; " + programFilesPath)
                     frmInput.ListBoxShow.TopIndex = frmInput.ListBoxShow.Items.Count - 1
                 End If
             End If
